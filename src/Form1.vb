@@ -77,7 +77,7 @@ Public Class Form1
 
         ' The tick handler writes index 1, so this size must be at least 2. outputBuffer stays
         ' Nothing until this line runs.
-        Array.Resize(outputBuffer, e.NUMBER_INPUT_DATA_INDICES)
+        Array.Resize(outputBuffer, e.OUTPUT_REPORT_BYTE_LENGTH)
         tmrContinuousDataCollect.Enabled = True
         tmrContinuousDataCollect.Start()
     End Sub

@@ -21,6 +21,7 @@ Public Class Form1Tests
 
     Private Sub WriteDevice(productId As Integer, report As String)
         File.WriteAllLines(device, {"VENDOR_ID=4660", "PRODUCT_ID=" & productId, "NUMBER_INPUT_DATA_INDICES=8",
+                                    "OUTPUT_REPORT_BYTE_LENGTH=9",
                                     "USAGE_PAGE=65280", "INPUT_REPORT=" & report})
     End Sub
 
@@ -54,7 +55,9 @@ Public Class Form1Tests
         Assert.True(WaitFor(Function() Shown("adcValue") = "4660", 5))
         Assert.Equal("25.063", Shown("dsValue"))
         Assert.Equal("43.956", Shown("lmValue"))
-        Assert.Equal("FF", File.ReadAllText(device & ".out").Split(" "c)(1))
+        Dim written = File.ReadAllText(device & ".out").Trim().Split(" "c)
+        Assert.Equal("FF", written(1))
+        Assert.Equal(9, written.Length)
 
         WriteDevice(1, "00 01 98 07 FF 00 07")
         Assert.True(WaitFor(Function() Shown("adcValue") = "7", 5))
